@@ -94,4 +94,16 @@ Namespace My
             End Set
         End Property
     End Class
+
+    <Global.Microsoft.VisualBasic.HideModuleNameAttribute(),  _
+     Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+     Global.System.Runtime.CompilerServices.CompilerGeneratedAttribute()>  _
+    Friend Module MySettingsProperty
+
+        Friend ReadOnly Property Settings() As Global.My.MySettings
+            Get
+                Return Global.My.MySettings.Default
+            End Get
+        End Property
+    End Module
 End Namespace
